@@ -42,9 +42,9 @@ Public Class frm_pWColorSelector
     Private XMLPath As String
     ''' <summary>
     ''' Only the first two letters of the culture name are kept, so "de-DE" becomes "de", which is
-    ''' matched against the Language column.
+    ''' matched against the Language column. The invariant culture has no name and gets the English row.
     ''' </summary>
-    Dim currCulture As String = Globalization.CultureInfo.CurrentCulture.ToString.Substring(0, 2)
+    Dim currCulture As String = Mid(Globalization.CultureInfo.CurrentCulture.ToString, 1, 2)
     Private currSelect As Integer
     Private dsetColors As New System.Data.DataSet
     Private colCounter As Integer = 0
@@ -280,11 +280,11 @@ Public Class frm_pWColorSelector
     End Sub
 
     Private Sub cmdFF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFF.Click
-        ' Six pages of 24 cover offsets 0 to 143. Past that the offset stops at 144 and the shown
-        ' page is not refilled.
+        ' Six pages of 24 cover offsets 0 to 143. Past that the offset stays on the shown last
+        ' page, which is not refilled.
         colCounter += 24
         If colCounter > 143 Then       '(6*24)-1
-            colCounter = 144
+            colCounter -= 24
         Else
             Call FillColorList()
         End If
@@ -432,7 +432,7 @@ Public Class frm_pWColorSelector
 
     Private Sub frm_pWColorSelector_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Every close saves the current working colours, including a close after Save, which
-        ' therefore writes the file twice.
-        cmdSaveChanges.PerformClick()
+        ' therefore writes the file twice. The dialog result stays as the close set it.
+        Call setMyColor()
     End Sub
 End Class

@@ -76,6 +76,9 @@ Public Class ColorSelectorTests
             Assert.False(form.detVwSelector.Items(4).Visible)
             Assert.True(form.detVwSelector.Items(5).Visible)
         End Using
+        Using form As frm_pWColorSelector = Open("")
+            Assert.Equal("Colours", form.Text)
+        End Using
     End Sub
 
     <Fact>
@@ -104,7 +107,7 @@ Public Class ColorSelectorTests
     End Sub
 
     <Fact>
-    Public Sub Palette_RewindOnTheFirstPageKeepsItAndTheLastPageHidesPanelsPastTheLastColour()
+    Public Sub Palette_StaysOnItsFirstAndLastPagesAndHidesPanelsPastTheLastColour()
         Using form As frm_pWColorSelector = Open()
             ClickItem(form, 0)
             form.cmdRew.PerformClick()
@@ -116,6 +119,8 @@ Public Class ColorSelectorTests
             Assert.Equal(Color.SeaGreen, form.pnl24.BackColor)
             Assert.Equal(Color.YellowGreen, form.pnl4.BackColor)
             Assert.False(form.pnl2.Visible Or form.pnl1.Visible Or form.pnl3.Visible)
+            form.cmdRew.PerformClick()
+            Assert.Equal(Color.Navy, form.pnl24.BackColor)
         End Using
     End Sub
 
@@ -156,13 +161,14 @@ Public Class ColorSelectorTests
     End Sub
 
     <Fact>
-    Public Sub Cancel_RestoresTheStoredColours()
+    Public Sub Cancel_RestoresTheStoredColoursAndReturnsCancel()
         Using form As frm_pWColorSelector = Open()
             ClickItem(form, 0)
             ClickAt(form.pnl1, 5, 5)
             form.cmdCancel.PerformClick()
             Assert.Equal(stored.ToArgb, form.GetColor1.ToArgb)
             form.Close()
+            Assert.Equal(DialogResult.Cancel, form.DialogResult)
         End Using
         Assert.Equal(stored.ToArgb, New pw_cls_Colors().GetUsedColors(settings)(0).ToArgb)
     End Sub
