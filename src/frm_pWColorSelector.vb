@@ -193,29 +193,27 @@ Public Class frm_pWColorSelector
     End Sub
 
     Private Function FillColorList()
-        Dim ctrColor As Integer
         Dim aControl As Control
         Dim aColorInfo As Color
         Dim anArray As System.Reflection.PropertyInfo()
         ' The palette is built from the properties of Color read by reflection. A property whose
         ' value is not a Color fails the cast and hides its panel.
         anArray = aColorInfo.GetType.GetProperties()
-        ctrColor = anArray.GetLength(0)
         ' colCounter is the first property index of the current page, and each page fills 24
         ' panels.
         Dim aCtrColor As Integer = colCounter
         For Each aControl In pnlColorSelect.Controls
             If TypeOf (aControl) Is Panel Then
                 Try
-                    CType(aControl, Panel).BackColor = _
+                    aControl.BackColor = _
                CType(anArray(aCtrColor).GetValue(aColorInfo, Nothing), Color)
-                    CType(aControl, Panel).Visible = True
+                    aControl.Visible = True
 
                     ' The index only advances after a successful cast. Panels past the end of the
                     ' property array throw and are hidden.
                     aCtrColor += 1
                 Catch
-                    CType(aControl, Panel).Visible = False
+                    aControl.Visible = False
                 End Try
             End If
         Next
