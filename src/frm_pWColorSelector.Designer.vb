@@ -61,11 +61,10 @@ Partial Class frm_pWColorSelector
         Dim ItemLink5 As Resco.Controls.ItemLink = New Resco.Controls.ItemLink
         Dim ItemLink6 As Resco.Controls.ItemLink = New Resco.Controls.ItemLink
         Dim RowTemplate1 As Resco.Controls.RowTemplate = New Resco.Controls.RowTemplate
-        Dim RowTemplate4 As Resco.Controls.RowTemplate
+        Dim RowTemplate4 As Resco.Controls.RowTemplate = New Resco.Controls.RowTemplate
         Dim TextCell1 As Resco.Controls.TextCell = New Resco.Controls.TextCell
         Dim TextCell2 As Resco.Controls.TextCell = New Resco.Controls.TextCell
         Dim TextCell3 As Resco.Controls.TextCell = New Resco.Controls.TextCell
-        RowTemplate4 = New Resco.Controls.RowTemplate
         Dim ImageCell3 As Resco.Controls.ImageCell = New Resco.Controls.ImageCell
         Dim TextCell6 As Resco.Controls.TextCell = New Resco.Controls.TextCell
         Me.iLstStyle = New System.Windows.Forms.ImageList
